@@ -122,7 +122,7 @@ Partial Class MonthForm
         Me.PanCalendar1.Name = "PanCalendar1"
         Me.PanCalendar1.Size = New System.Drawing.Size(200, 48)
         Me.PanCalendar1.SunDate = New Date(2004, 6, 21, 0, 0, 0, 0)
-        Me.PanCalendar1.SunDateFormat = MonthCal.DFCalControl.ShowDataType.LongData
+        Me.PanCalendar1.SunDateFormat = MonthCal.DFCalControl.ShowDataType.OnlyDate
         Me.PanCalendar1.TabIndex = 20
         '
         'PanCalendar2
@@ -136,7 +136,7 @@ Partial Class MonthForm
         Me.PanCalendar2.Name = "PanCalendar2"
         Me.PanCalendar2.Size = New System.Drawing.Size(200, 48)
         Me.PanCalendar2.SunDate = New Date(2004, 6, 20, 0, 0, 0, 0)
-        Me.PanCalendar2.SunDateFormat = MonthCal.DFCalControl.ShowDataType.LongData
+        Me.PanCalendar2.SunDateFormat = MonthCal.DFCalControl.ShowDataType.OnlyDate
         Me.PanCalendar2.TabIndex = 19
         '
         'dayCount

@@ -386,7 +386,7 @@ Partial Class NoteForm
         Me.EndDate.RightToLeft = CType(resources.GetObject("EndDate.RightToLeft"), System.Windows.Forms.RightToLeft)
         Me.EndDate.Size = CType(resources.GetObject("EndDate.Size"), System.Drawing.Size)
         Me.EndDate.SunDate = New Date(2004, 6, 20, 0, 0, 0, 0)
-        Me.EndDate.SunDateFormat = MonthCal.DFCalControl.ShowDataType.ShowYMD
+        Me.EndDate.SunDateFormat = MonthCal.DFCalControl.ShowDataType.OnlyDate
         Me.EndDate.TabIndex = CType(resources.GetObject("EndDate.TabIndex"), Integer)
         Me.EndDate.Time = New Date(CType(0, Long))
         Me.EndDate.Visible = CType(resources.GetObject("EndDate.Visible"), Boolean)
@@ -563,7 +563,7 @@ Partial Class NoteForm
         Me.NoteDate.RightToLeft = CType(resources.GetObject("NoteDate.RightToLeft"), System.Windows.Forms.RightToLeft)
         Me.NoteDate.Size = CType(resources.GetObject("NoteDate.Size"), System.Drawing.Size)
         Me.NoteDate.SunDate = New Date(2004, 6, 20, 0, 0, 0, 0)
-        Me.NoteDate.SunDateFormat = MonthCal.DFCalControl.ShowDataType.ShowDMY
+        Me.NoteDate.SunDateFormat = MonthCal.DFCalControl.ShowDataType.DateTime
         Me.NoteDate.TabIndex = CType(resources.GetObject("NoteDate.TabIndex"), Integer)
         Me.NoteDate.Time = New Date(CType(0, Long))
         Me.NoteDate.Visible = CType(resources.GetObject("NoteDate.Visible"), Boolean)
