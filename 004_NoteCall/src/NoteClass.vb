@@ -255,6 +255,10 @@ Public Class NoteClass
     End Function
 
     Public Function IsNoteTime(ByVal VarTime As Date) As Boolean
+        For i As Integer = 0 To varRepeatTimes - 1
+            If RunNoteTime(i) = VarTime Then Return True
+        Next
+        Return False
     End Function
 
 #End Region

@@ -72,10 +72,10 @@ Public Class NoteForm
 
         '搜索Midi文件中的所有midi文件,并用数组返回
         Dim midFiles() As String
-        ' The Replace collapses the doubled separator when StartupPath already ends in one. For
-        ' example, "C:\" & "\midi" gives "C:\\midi", which becomes "C:\midi".
-        If System.IO.Directory.Exists((Application.StartupPath & "\midi").Replace("\\", "\")) Then
-            midFiles = System.IO.Directory.GetFiles((Application.StartupPath & "\midi").Replace("\\", "\"), "*.mid")
+        ' Path.Combine joins the folder with the right separator, also where StartupPath already ends
+        ' in one; Directory.GetFiles takes no "\" on Mono.
+        If System.IO.Directory.Exists(System.IO.Path.Combine(Application.StartupPath, "midi")) Then
+            midFiles = System.IO.Directory.GetFiles(System.IO.Path.Combine(Application.StartupPath, "midi"), "*.mid")
             '将数组赋值到combobox
             Dim i As Integer
             MusicComboBox.Items.Clear()
@@ -86,7 +86,7 @@ Public Class NoteForm
 
             ' Wave files are listed after the midi files. Only bare names are stored, and
             ' PlayMusic_Click rebuilds the full path from this folder.
-            midFiles = System.IO.Directory.GetFiles((Application.StartupPath & "\midi").Replace("\\", "\"), "*.wav")
+            midFiles = System.IO.Directory.GetFiles(System.IO.Path.Combine(Application.StartupPath, "midi"), "*.wav")
             '将数组赋值到combobox
             For i = 0 To midFiles.Length - 1
                 '显示文件名

@@ -72,32 +72,32 @@ Public Class HideForm
 
 
     Private Sub AboutMenu_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AboutMenu.Click
-        RunExe("aboutSelreRex.exe", "-Wangfang")
+        RunExe("aboutSelreRex.exe", "-Teldevan")
         Me.WindowState = FormWindowState.Minimized
         Me.Hide()
     End Sub
 
     Private Sub MI_Icon_Count_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MI_Icon_Count.Click
-        RunExe("DateCaculator.exe", "-Wangfang")
+        RunExe("DateCaculator.exe", "-STARTKEY")
         Me.WindowState = FormWindowState.Minimized
         Me.Hide()
     End Sub
 
     Private Sub MI_Icon_AddNew_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MI_Icon_AddNew.Click
-        RunExe("NewNote.exe", "-Wangfang")
+        RunExe("NewNote.exe", "-Teldevan")
         Me.WindowState = FormWindowState.Minimized
         Me.Hide()
 
     End Sub
 
     Private Sub ClockNotifyIcon_DoubleClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ClockNotifyIcon.DoubleClick
-        RunExe("ChangeNote.exe", "-Wangfang")
+        RunExe("ChangeNote.exe", "-Teldevan")
         Me.WindowState = FormWindowState.Minimized
         Me.Hide()
     End Sub
 
     Private Sub MI_Icon_ReadNote_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MI_Icon_ReadNote.Click
-        RunExe("ChangeNote.exe", "-Wangfang")
+        RunExe("ChangeNote.exe", "-Teldevan")
         Me.WindowState = FormWindowState.Minimized
         Me.Hide()
     End Sub
@@ -170,7 +170,7 @@ Public Class HideForm
         ' example, "C:\" plus "\midi\x.mid" becomes "C:\midi\x.mid".
         Dim strNoteMusic As String = IIf(varNote.NoteMusic.Length() > 0, (Application.StartupPath & "\midi\" & varNote.NoteMusic).Replace("\\", "\"), "")
         ' Each value is quoted so that spaces in the name or path stay in one argument.
-        Dim CmdLine As String = """-n" & varNote.NoteName & """ ""-m" & strNoteMusic & """ -Wangfang ""-T" & varNote.NoteTime & Chr(34)
+        Dim CmdLine As String = """-n" & varNote.NoteName & """ ""-m" & strNoteMusic & """ -EXAMPLEKEY ""-T" & varNote.NoteTime & Chr(34)
         RunExe("note.exe", CmdLine)
         Me.WindowState = FormWindowState.Minimized
         Me.Hide()

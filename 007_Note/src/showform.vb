@@ -23,6 +23,9 @@ Public Class showForm
         Me.Left = Me.GetScreenWorkingArea.Width - 164 '将窗体定位到屏幕的右侧
         topstep = 0
         moveStep = -8 '设置窗体上滚
+        ' Mono draws a LinkLabel aligned to the middle below its bounds, where it can be neither read
+        ' nor clicked.
+        NoteLabel.TextAlign = ContentAlignment.TopLeft
         Dim argCount As Integer
         Dim checkFlag As Boolean
         Dim sArgs() As String '接受命令行数组
