@@ -32,7 +32,9 @@ Public Class HideForm
         If lngAtom Then
             ' Windows 95 下，查找到原子就意味着已经运行了一个实例，
             ' 不管有没有显示窗体。
+            ClockNotifyIcon.Visible = False
             Me.Dispose()
+            End
         Else
             AtomId = GlobalAddAtom(strAtom)
         End If
