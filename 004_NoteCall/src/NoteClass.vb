@@ -330,9 +330,6 @@ Public Class NoteClass
                         Case RepeatTypeEnum.Day
                             ' Inclusive count: 1 Jan to 10 Jan gives 10 repeats.
                             varRepeatTimes = varEndDate.Subtract(varBeginDate).Days + 1
-                            If varEndDate.Day < varBeginDate.Day Then
-                                varRepeatTimes -= 1
-                            End If
                         Case RepeatTypeEnum.LunaMonth
                             varRepeatTimes = np.SubtractLunaMonth(varBeginDate) + 1
                             Dim nowdfdate As New DFDate(varBeginDate)
