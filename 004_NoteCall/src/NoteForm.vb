@@ -125,10 +125,10 @@ Public Class NoteForm
             ObjWav = Nothing
         End If
 
-        ' Closing runs for every way of leaving the form, but only SaveButton_Click sets Tag. The
-        ' flag is cleared at once, so a later close that does not come through Save skips these
-        ' checks.
-        If Not (SaveButton.Tag = True) Then Exit Sub
+        ' Closing runs for every way of leaving the form, but only Save sets Tag or, through its
+        ' DialogResult, OK (Mono raises Closing before the button's Click). The flag is cleared at
+        ' once, so a later close that does not come through Save skips these checks.
+        If Not (SaveButton.Tag = True Or DialogResult = DialogResult.OK) Then Exit Sub
         SaveButton.Tag = Nothing
         '记录标题
         If NoteName.Text.Length <= 0 Then
