@@ -56,7 +56,9 @@ Public Class NoteList
     End Sub
 
     Public Sub DataBind(ByVal DFdatagrid As DataGrid)
-        DFdatagrid.DataSource = DS
+        ' Bound again to the same source, Mono's DataGrid drops the table style's columns; the grid
+        ' follows the table's changes by itself.
+        If DFdatagrid.DataSource IsNot DS Then DFdatagrid.DataSource = DS
         DFdatagrid.DataMember = DS.Tables("Note").TableName
         DFdatagrid.Refresh()
     End Sub

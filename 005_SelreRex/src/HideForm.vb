@@ -118,15 +118,14 @@ Public Class HideForm
     End Sub
 
     ''' <summary>
-    ''' Designer starts NoteTimer at 1000 ms. Ticks are skipped until the clock reaches second 0,
-    ''' then the interval becomes 60000, so later ticks land near each minute boundary.
+    ''' Designer starts NoteTimer at 1000 ms. Only the tick in second 0 of each minute does the work;
+    ''' a 60000 ms interval would drift past second 0 by the time each tick takes, and stop.
     ''' </summary>
     Private Sub NoteTimer_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NoteTimer.Tick
         '逢0秒才处理
         If Now.Second <> 0 Then
             Exit Sub
         End If
-        Me.NoteTimer.Interval = 60000
         ' The 1900-01-01 value marks that no file time has been recorded yet. The splash path
         ' builds DPNote without recording one, so the first aligned tick builds it again.
         If NoteFileTime = New DateTime(1900, 1, 1, 0, 0, 0, 0) Then
