@@ -10,5 +10,5 @@ if [ -z "$DISPLAY" ]; then
     rm -f "/tmp/kernel32-atoms$DISPLAY"
 fi
 pgrep -x trayer >/dev/null || { trayer --edge bottom --align right --widthtype pixel --width 100 --height 24 & sleep 1; }
-export MONO_IOMAP=all MONO_PATH="$PWD/bin" PATH="$PWD/stubs:$PATH"
+export LANG=zh_CN.UTF-8 MONO_IOMAP=all MONO_PATH="$PWD/bin" PATH="$PWD/stubs:$PATH"
 exec mono bin/SelreRex.exe "$@"
