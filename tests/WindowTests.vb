@@ -42,6 +42,9 @@ Public Class WindowTests
             Assert.Equal(New String() {"NoteName", "Status", "BeginTime", "Period", "RunTimes", "MusicName"}, maps.ToArray)
             Assert.Equal("喝水", f.dfDataGrid(0, 1))
             Assert.Equal("a.mid", f.dfDataGrid(0, 8))
+            'NoteChanged binds the grid again after every change
+            nl.DataBind(f.dfDataGrid)
+            Assert.Equal(9, f.NoteTableStyle.GridColumnStyles.Count)
         End Using
     End Sub
 
