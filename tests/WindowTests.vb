@@ -48,6 +48,32 @@ Public Class WindowTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub NewNoteSavesWhatTheDialogHolds()
+        NoteCallTests.WriteNotes()
+        Dim fill As New Timer With {.Interval = 200}
+        AddHandler fill.Tick, Sub()
+                                  For Each f As Form In Application.OpenForms
+                                      Dim nf As NoteCall.NoteForm = TryCast(f, NoteCall.NoteForm)
+                                      If nf IsNot Nothing Then
+                                          fill.Stop()
+                                          nf.NoteName.Text = "喝水"
+                                          nf.DayOptional.Checked = True
+                                          nf.SaveButton.PerformClick()
+                                          Exit For
+                                      End If
+                                  Next
+                              End Sub
+        fill.Start()
+        Dim nl As New NoteCall.NoteList
+        nl.AddNewNote(True)
+        Dim ds As New DataSet
+        ds.ReadXml(IO.Path.Combine(Application.StartupPath, "SelreRex.dat"))
+        Dim row As DataRow = ds.Tables("Note").Rows(0)
+        Assert.Equal("喝水", row("NoteName"))
+        Assert.Equal(CInt(NoteCall.NoteClass.RepeatTypeEnum.Day), CInt(row("RepeatType")))
+    End Sub
+
     Private Completed As Boolean
 
     <Fact>
