@@ -74,6 +74,23 @@ Public Class WindowTests
         Assert.Equal(CInt(NoteCall.NoteClass.RepeatTypeEnum.Day), CInt(row("RepeatType")))
     End Sub
 
+    <Fact>
+    Public Sub TrayTooltipShowsTodayAndTheNextReminder()
+        Using f As New SelreRex.HideForm
+            Dim nextNote As MethodInfo = GetType(SelreRex.HideForm).GetMethod("DPNote_NextNote", BindingFlags.NonPublic Or BindingFlags.Instance)
+            Dim icon As NotifyIcon = CType(GetType(SelreRex.HideForm).GetField("_ClockNotifyIcon", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f), NotifyIcon)
+            Dim n As New NoteCall.NoteList.NextType
+            nextNote.Invoke(f, New Object() {n})
+            Dim today As New MonthCal.DFDate(Now)
+            Assert.Equal(today.LongSunDate & vbCrLf & today.LongMonthDate & vbCrLf & "当前无提醒", icon.Text)
+            n.NoteName = "喝水"
+            n.NoteTime = #1/2/2030 9:00:00 AM#
+            nextNote.Invoke(f, New Object() {n})
+            Assert.Contains(vbCrLf & "喝水" & vbCrLf, icon.Text)
+            icon.Visible = False
+        End Using
+    End Sub
+
     Private Completed As Boolean
 
     <Fact>
