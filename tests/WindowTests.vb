@@ -48,30 +48,93 @@ Public Class WindowTests
         End Using
     End Sub
 
+    Friend Shared Messages As New List(Of String)
+
+    ''' <summary>
+    ''' Answers the dialogs that open next as a user would, one step each: a step runs on the top
+    ''' modal form once it is no longer the form the step before ran on.
+    ''' </summary>
+    Friend Shared Sub Answer(ByVal ParamArray Steps As Action(Of Form)())
+        Dim i As Integer, last As Form = Nothing
+        Dim t As New Timer With {.Interval = 100}
+        AddHandler t.Tick, Sub()
+                               Dim top As Form = Application.OpenForms.Cast(Of Form).LastOrDefault(Function(f) f.Visible And f.Modal)
+                               If top Is Nothing OrElse top Is last Then Return
+                               last = top
+                               i += 1
+                               If i = Steps.Length Then t.Stop()
+                               Steps(i - 1)(top)
+                           End Sub
+        t.Start()
+    End Sub
+
+    ''' <summary>
+    ''' Records a message box's caption and text and clicks its first button (OK, or Yes).
+    ''' </summary>
+    Friend Shared Sub Ok(ByVal box As Form)
+        Messages.Add(box.Text & ":" & CStr(box.GetType.GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(box)))
+        box.Controls.OfType(Of Button).First.PerformClick()
+    End Sub
+
+    Friend Shared Function Fill(ByVal Name As String, Optional ByVal Start As Date = Nothing) As Action(Of Form)
+        Return Sub(f)
+                   Dim nf As NoteCall.NoteForm = CType(f, NoteCall.NoteForm)
+                   nf.NoteName.Text = Name
+                   If Start <> Nothing Then
+                       nf.NoteDate.SunDate = Start
+                       nf.NoteDate.Time = Start
+                   End If
+                   nf.DayOptional.Checked = True
+                   nf.SaveButton.PerformClick()
+               End Sub
+    End Function
+
+    Friend Shared Function SavedNotes() As DataRowCollection
+        Dim ds As New DataSet
+        ds.ReadXml(IO.Path.Combine(Application.StartupPath, "SelreRex.dat"))
+        Return ds.Tables("Note").Rows
+    End Function
+
     <Fact>
     Public Sub NewNoteSavesWhatTheDialogHolds()
         NoteCallTests.WriteNotes()
-        Dim fill As New Timer With {.Interval = 200}
-        AddHandler fill.Tick, Sub()
-                                  For Each f As Form In Application.OpenForms
-                                      Dim nf As NoteCall.NoteForm = TryCast(f, NoteCall.NoteForm)
-                                      If nf IsNot Nothing Then
-                                          fill.Stop()
-                                          nf.NoteName.Text = "喝水"
-                                          nf.DayOptional.Checked = True
-                                          nf.SaveButton.PerformClick()
-                                          Exit For
-                                      End If
-                                  Next
-                              End Sub
-        fill.Start()
+        Answer(Fill("喝水"))
         Dim nl As New NoteCall.NoteList
         nl.AddNewNote(True)
-        Dim ds As New DataSet
-        ds.ReadXml(IO.Path.Combine(Application.StartupPath, "SelreRex.dat"))
-        Dim row As DataRow = ds.Tables("Note").Rows(0)
+        Dim row As DataRow = SavedNotes(0)
         Assert.Equal("喝水", row("NoteName"))
         Assert.Equal(CInt(NoteCall.NoteClass.RepeatTypeEnum.Day), CInt(row("RepeatType")))
+    End Sub
+
+    <Fact>
+    Public Sub DuplicateNameReopensTheDialogWithWhatWasEntered()
+        NoteCallTests.WriteNotes(New NoteCall.NoteClass("喝水", #1/1/2030#, #9:00:00 AM#, ""))
+        Messages.Clear()
+        Answer(Fill("喝水", #1/5/2030 7:45:00 AM#), AddressOf Ok, Fill("吃饭"))
+        Dim nl As New NoteCall.NoteList
+        nl.AddNewNote(True)
+        Assert.Contains("已经存在", Messages(0))
+        Dim row As DataRow = SavedNotes(1)
+        Assert.Equal("吃饭", row("NoteName"))
+        Assert.Equal(#1/5/2030#, CDate(row("BeginDate")))
+        Assert.Equal("07:45", CDate(row("NoteTime")).ToString("HH:mm"))
+    End Sub
+
+    <Fact>
+    Public Sub ChangeNoteOpensWithNoRemindersThenShowsANewOne()
+        NoteCallTests.WriteNotes()
+        Using f As New ChangeNote.mainForm
+            'Load's switch check would end the test host, so the test joins the list as Load does
+            RemoveHandler f.Load, CType([Delegate].CreateDelegate(GetType(EventHandler), f, "mainForm_Load"), EventHandler)
+            Dim nl As New NoteCall.NoteList
+            GetType(ChangeNote.mainForm).GetProperty("varNoteList", BindingFlags.NonPublic Or BindingFlags.Instance).SetValue(f, nl)
+            nl.DataBind(f.dfDataGrid)
+            f.Show()
+            Application.DoEvents()
+            Answer(Fill("喝水"))
+            f.MenuNew.PerformClick()
+            Assert.Equal("喝水", f.dfDataGrid(0, 1))
+        End Using
     End Sub
 
     <Fact>

@@ -168,6 +168,9 @@ Public Class NoteForm
         Else
             PanNote.MusicName = ""
         End If
+        ' Saved: the handlers go back to a throwaway note, so a reopened dialog's date controls,
+        ' which start at today as they load, do not overwrite the caller's note before Load.
+        If Not e.Cancel Then PanNote = New NoteClass
 
     End Sub
     '**********************窗体关闭事件***************************

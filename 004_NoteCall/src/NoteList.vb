@@ -57,9 +57,11 @@ Public Class NoteList
 
     Public Sub DataBind(ByVal DFdatagrid As DataGrid)
         ' Bound again to the same source, Mono's DataGrid drops the table style's columns; the grid
-        ' follows the table's changes by itself.
+        ' follows the table's changes by itself. Its list allows no new row: Mono's grid, entered
+        ' while the list is empty, edits row 0 when new rows are allowed, which a read-only grid lacks.
         If DFdatagrid.DataSource IsNot DS Then DFdatagrid.DataSource = DS
         DFdatagrid.DataMember = DS.Tables("Note").TableName
+        CType(CType(DFdatagrid.BindingContext(DS, DFdatagrid.DataMember), CurrencyManager).List, DataView).AllowNew = False
         DFdatagrid.Refresh()
     End Sub
 
