@@ -29,25 +29,6 @@ Public Class WindowTests
         End Using
     End Sub
 
-    <Fact>
-    Public Sub ChangeNoteGridShowsTheReminders()
-        NoteCallTests.WriteNotes(New NoteCall.NoteClass("喝水", #1/1/2030#, #9:00:00 AM#, "a.mid"))
-        Using f As New ChangeNote.mainForm
-            Dim nl As New NoteCall.NoteList
-            nl.DataBind(f.dfDataGrid)
-            Dim maps As New List(Of String)
-            For Each c As DataGridColumnStyle In f.dfDataGrid.TableStyles("Note").GridColumnStyles
-                If c.Width > 0 Then maps.Add(c.MappingName)
-            Next
-            Assert.Equal(New String() {"NoteName", "Status", "BeginTime", "Period", "RunTimes", "MusicName"}, maps.ToArray)
-            Assert.Equal("喝水", f.dfDataGrid(0, 1))
-            Assert.Equal("a.mid", f.dfDataGrid(0, 8))
-            'NoteChanged binds the grid again after every change
-            nl.DataBind(f.dfDataGrid)
-            Assert.Equal(9, f.NoteTableStyle.GridColumnStyles.Count)
-        End Using
-    End Sub
-
     Friend Shared Messages As New List(Of String)
 
     ''' <summary>
@@ -121,7 +102,7 @@ Public Class WindowTests
     End Sub
 
     <Fact>
-    Public Sub ChangeNoteOpensWithNoRemindersThenShowsANewOne()
+    Public Sub ChangeNoteOpensEmptyThenShowsANewReminderInSixColumns()
         NoteCallTests.WriteNotes()
         Using f As New ChangeNote.mainForm
             'Load's switch check would end the test host, so the test joins the list as Load does
@@ -133,7 +114,14 @@ Public Class WindowTests
             Application.DoEvents()
             Answer(Fill("喝水"))
             f.MenuNew.PerformClick()
+            Dim maps As New List(Of String)
+            For Each c As DataGridColumnStyle In f.NoteTableStyle.GridColumnStyles
+                If c.Width > 0 Then maps.Add(c.MappingName)
+            Next
+            Assert.Equal(New String() {"NoteName", "Status", "BeginTime", "Period", "RunTimes", "MusicName"}, maps.ToArray)
             Assert.Equal("喝水", f.dfDataGrid(0, 1))
+            Assert.Contains("每天", CStr(f.dfDataGrid(0, 4)))
+            Assert.True(f.dfDataGrid.GetCellBounds(0, 1).Height > 0)
         End Using
     End Sub
 

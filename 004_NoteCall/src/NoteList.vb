@@ -56,12 +56,15 @@ Public Class NoteList
     End Sub
 
     Public Sub DataBind(ByVal DFdatagrid As DataGrid)
-        ' Bound again to the same source, Mono's DataGrid drops the table style's columns; the grid
-        ' follows the table's changes by itself. Its list allows no new row: Mono's grid, entered
-        ' while the list is empty, edits row 0 when new rows are allowed, which a read-only grid lacks.
+        ' Bound again to the same source, Mono's DataGrid drops the table style's columns, so the
+        ' list is refreshed instead: Mono's grid misses the first row added to an empty list. The
+        ' list allows no new row: Mono's grid, entered while the list is empty, edits row 0 when new
+        ' rows are allowed, which a read-only grid lacks.
         If DFdatagrid.DataSource IsNot DS Then DFdatagrid.DataSource = DS
         DFdatagrid.DataMember = DS.Tables("Note").TableName
-        CType(CType(DFdatagrid.BindingContext(DS, DFdatagrid.DataMember), CurrencyManager).List, DataView).AllowNew = False
+        Dim NoteRows As CurrencyManager = CType(DFdatagrid.BindingContext(DS, DFdatagrid.DataMember), CurrencyManager)
+        CType(NoteRows.List, DataView).AllowNew = False
+        NoteRows.Refresh()
         DFdatagrid.Refresh()
     End Sub
 
