@@ -33,9 +33,11 @@ Public Class WindowTests
 
     ''' <summary>
     ''' Answers the dialogs that open next as a user would, one step each: a step runs on the top
-    ''' modal form once it is no longer the form the step before ran on.
+    ''' modal form once it is no longer the form the step before ran on, outside the timer's tick,
+    ''' so that a message box the step opens is answered too. Steps left over when the test is done
+    ''' are dropped by disposing the timer returned.
     ''' </summary>
-    Friend Shared Sub Answer(ByVal ParamArray Steps As Action(Of Form)())
+    Friend Shared Function Answer(ByVal ParamArray Steps As Action(Of Form)()) As Timer
         Dim i As Integer, last As Form = Nothing
         Dim t As New Timer With {.Interval = 100}
         AddHandler t.Tick, Sub()
@@ -44,10 +46,11 @@ Public Class WindowTests
                                last = top
                                i += 1
                                If i = Steps.Length Then t.Stop()
-                               Steps(i - 1)(top)
+                               top.BeginInvoke(Steps(i - 1), top)
                            End Sub
         t.Start()
-    End Sub
+        Return t
+    End Function
 
     ''' <summary>
     ''' Records a message box's caption and text and clicks its first button (OK, or Yes).
@@ -122,6 +125,127 @@ Public Class WindowTests
             Assert.Equal("喝水", f.dfDataGrid(0, 1))
             Assert.Contains("每天", CStr(f.dfDataGrid(0, 4)))
             Assert.True(f.dfDataGrid.GetCellBounds(0, 1).Height > 0)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub NoteFormRefusesAnEmptyNameANoCountAndAnEarlyEnd()
+        NoteCallTests.WriteNotes()
+        Messages.Clear()
+        Dim nf As NoteCall.NoteForm = Nothing
+        'the last two steps answer a refusal that 取消 would wrongly repeat
+        Dim rest As Timer = Answer(Sub(f)
+                                       nf = CType(f, NoteCall.NoteForm)
+                                       nf.NoteName.Text = ""
+                                       nf.SaveButton.PerformClick()
+                                   End Sub, AddressOf Ok,
+                                   Sub(f)
+                                       nf.NoteName.Text = "喝水"
+                                       nf.RunTimeOption1.Checked = True
+                                       nf.TextBoxRunTimes.Text = "0"
+                                       nf.SaveButton.PerformClick()
+                                   End Sub, AddressOf Ok,
+                                   Sub(f)
+                                       nf.RunTimeOption2.Checked = True
+                                       nf.EndDate.SunDate = nf.NoteDate.SunDate.AddDays(-1)
+                                       nf.SaveButton.PerformClick()
+                                   End Sub, AddressOf Ok,
+                                   Sub(f) nf.CancelB.PerformClick(), AddressOf Ok, Sub(f) nf.CancelB.PerformClick())
+        Dim nl As New NoteCall.NoteList
+        nl.AddNewNote(True)
+        rest.Dispose()
+        Assert.Equal(New String() {"NoteCall:请输入提醒的名称！", "NoteCall:请输入一个大于0的数字在重复次数的空格内！", "NoteCall:请选择结束日期大于提醒的开始日期！"}, Messages.ToArray)
+        Assert.Equal(0, SavedNotes.Count)
+    End Sub
+
+    <Fact>
+    Public Sub ChangeNoteChangesAndDeletesTheSelectedReminder()
+        Dim file As String = IO.Path.Combine(Application.StartupPath, "SelreRex.dat")
+        NoteCallTests.WriteNotes(New NoteCall.NoteClass("喝水", #1/1/2030#, #9:00:00 AM#, ""), New NoteCall.NoteClass("吃饭", #1/1/2030#, #12:00:00 PM#, ""))
+        Messages.Clear()
+        Dim nl As New NoteCall.NoteList
+        Answer(Fill("散步"))
+        nl.ChangeNote(1)
+        Assert.Equal("散步", SavedNotes(1)("NoteName"))
+        Answer(AddressOf Ok)
+        nl.DeleteNote(0)
+        Assert.Equal(1, SavedNotes.Count)
+        Assert.Equal("散步", SavedNotes(0)("NoteName"))
+        NoteCallTests.WriteNotes()
+        Dim written As Date = IO.File.GetLastWriteTime(file)
+        nl = New NoteCall.NoteList
+        Answer(AddressOf Ok, AddressOf Ok)
+        nl.ChangeNote(0)
+        nl.DeleteNote(0)
+        Assert.Equal(New String() {"NoteCall:真的要删除喝水吗？", "NoteCall:没有提醒可以被修改！", "NoteCall:没有提醒可以被删除！"}, Messages.ToArray)
+        Assert.Equal(written, IO.File.GetLastWriteTime(file))
+    End Sub
+
+    <Fact>
+    Public Sub MissedRemindersAreReportedOnceAndRecorded()
+        If Now.Second > 55 Then Threading.Thread.Sleep(6000)
+        Dim clock As Date = Now
+        Dim t As New Date(clock.Year, clock.Month, clock.Day, clock.Hour, clock.Minute, 0)
+        NoteCallTests.WriteNotes(New NoteCall.NoteClass("过去", t.Date.AddDays(-2), t, "", NoteCall.NoteClass.RepeatTypeEnum.Day, NoteCall.NoteClass.EndTypeEnum.FinityTime, 4), _
+                                 New NoteCall.NoteClass("暂停", t.Date.AddDays(-2), t, "", NoteCall.NoteClass.RepeatTypeEnum.Day, NoteCall.NoteClass.EndTypeEnum.FinityTime, 2, , True))
+        Dim passFile As String = IO.Path.Combine(Application.StartupPath, "PassData.dat")
+        IO.File.Delete(passFile)
+        Messages.Clear()
+        Dim rest As Timer = Answer(AddressOf Ok, AddressOf Ok, AddressOf Ok, AddressOf Ok)
+        Dim nl As New NoteCall.NoteList
+        nl.ShowMissNote()
+        nl.ShowMissNote()
+        rest.Dispose()
+        Assert.Equal(2, Messages.Count)
+        Assert.StartsWith("过期提醒:提醒名称：过去" & vbNewLine & "提醒时间：" & t.AddDays(-2).ToLongDateString, Messages(0))
+        Assert.StartsWith("过期提醒:提醒名称：过去" & vbNewLine & "提醒时间：" & t.AddDays(-1).ToLongDateString, Messages(1))
+        Dim pass As New DataSet
+        pass.ReadXml(passFile)
+        Assert.Equal(2, pass.Tables("PassNote").Rows.Count)
+    End Sub
+
+    <Fact>
+    Public Sub ClickedPopUpIsNotReportedAsMissed()
+        Dim t As Date = Today.AddDays(-1).AddHours(9)
+        NoteCallTests.WriteNotes(New NoteCall.NoteClass("喝水", t.Date, t, "", NoteCall.NoteClass.RepeatTypeEnum.Day, NoteCall.NoteClass.EndTypeEnum.FinityTime, 1))
+        IO.File.Delete(IO.Path.Combine(Application.StartupPath, "PassData.dat"))
+        Using f As New Note.showForm
+            'what showForm's Load takes from SelreRex's -n and -T
+            f.NoteLabel.Text = "喝水"
+            GetType(Note.showForm).GetField("NoteTime", BindingFlags.NonPublic Or BindingFlags.Instance).SetValue(f, "" & t)
+            Answer(AddressOf Ok)
+            GetType(Note.showForm).GetMethod("NoteLabel_LinkClicked", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f, New Object() {f.NoteLabel, Nothing})
+        End Using
+        Messages.Clear()
+        Dim rest As Timer = Answer(AddressOf Ok)
+        Dim nl As New NoteCall.NoteList
+        nl.ShowMissNote()
+        rest.Dispose()
+        Assert.Empty(Messages)
+    End Sub
+
+    <Fact>
+    Public Sub TimedShutdownCountsDownThenShutsDown()
+        Using f As New SelreRex.HideForm
+            Dim counts As New List(Of String)
+            Dim countdown As SelreRex.SetShutDown = Nothing
+            Answer(Sub(d)
+                       countdown = CType(d, SelreRex.SetShutDown)
+                       AddHandler countdown.Timer1.Tick, Sub() If countdown.Mtime.Visible Then counts.Add(countdown.Mtime.Text)
+                       countdown.shutDownTime.Value = Now.AddSeconds(12)
+                       countdown.ButtonOK.PerformClick()
+                   End Sub)
+            f.MI_Ico_ShutDown.PerformClick()
+            Assert.True(f.MI_Ico_ShutDown.Checked)
+            Dim started As Date = Now
+            While counts.LastOrDefault <> "1" And Now < started.AddSeconds(20)
+                Application.DoEvents()
+                Threading.Thread.Sleep(50)
+            End While
+            Assert.True(countdown.Mtime.Visible)
+            Assert.Equal(New String() {"10", "9", "8", "7", "6", "5", "4", "3", "2", "1"}, counts.ToArray)
+            countdown.Dispose()
+            CType(GetType(SelreRex.HideForm).GetField("_ClockNotifyIcon", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f), NotifyIcon).Visible = False
         End Using
     End Sub
 

@@ -125,10 +125,10 @@ Public Class NoteForm
             ObjWav = Nothing
         End If
 
-        ' Closing runs for every way of leaving the form, but only Save sets Tag or, through its
-        ' DialogResult, OK (Mono raises Closing before the button's Click). The flag is cleared at
-        ' once, so a later close that does not come through Save skips these checks.
-        If Not (SaveButton.Tag = True Or DialogResult = DialogResult.OK) Then Exit Sub
+        ' Closing runs for every way of leaving the form, but only Save gives it DialogResult OK.
+        ' Save's Tag cannot tell: Mono raises Closing before the button's Click, so after a refused
+        ' save the Tag would still be set when 取消 closes the form.
+        If DialogResult <> DialogResult.OK Then Exit Sub
         SaveButton.Tag = Nothing
         '记录标题
         If NoteName.Text.Length <= 0 Then
@@ -227,8 +227,8 @@ Public Class NoteForm
     End Sub
 
     ''' <summary>
-    ''' SaveButton has DialogResult OK, so the form closes after this handler and Closing sees the
-    ''' flag.
+    ''' SaveButton has DialogResult OK, which Closing checks; on Mono this handler runs after
+    ''' Closing.
     ''' </summary>
     Private Sub SaveButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SaveButton.Click
         '用户按保存，窗体退出时保存数据
