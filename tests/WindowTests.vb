@@ -245,7 +245,7 @@ Public Class WindowTests
             Assert.True(countdown.Mtime.Visible)
             Assert.Equal(New String() {"10", "9", "8", "7", "6", "5", "4", "3", "2", "1"}, counts.ToArray)
             countdown.Dispose()
-            CType(GetType(SelreRex.HideForm).GetField("_ClockNotifyIcon", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f), NotifyIcon).Visible = False
+            f.ClockNotifyIcon.Visible = False
         End Using
     End Sub
 
@@ -253,7 +253,7 @@ Public Class WindowTests
     Public Sub TrayTooltipShowsTodayAndTheNextReminder()
         Using f As New SelreRex.HideForm
             Dim nextNote As MethodInfo = GetType(SelreRex.HideForm).GetMethod("DPNote_NextNote", BindingFlags.NonPublic Or BindingFlags.Instance)
-            Dim icon As NotifyIcon = CType(GetType(SelreRex.HideForm).GetField("_ClockNotifyIcon", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f), NotifyIcon)
+            Dim icon As NotifyIcon = f.ClockNotifyIcon
             Dim n As New NoteCall.NoteList.NextType
             nextNote.Invoke(f, New Object() {n})
             Dim today As New MonthCal.DFDate(Now)

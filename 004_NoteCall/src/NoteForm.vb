@@ -125,11 +125,10 @@ Public Class NoteForm
             ObjWav = Nothing
         End If
 
-        ' Closing runs for every way of leaving the form, but only Save gives it DialogResult OK.
-        ' Save's Tag cannot tell: Mono raises Closing before the button's Click, so after a refused
-        ' save the Tag would still be set when 取消 closes the form.
+        ' Closing runs for every way of leaving the form, but only Save gives it DialogResult OK. A
+        ' flag set in Save's Click cannot tell: Mono raises Closing before that Click, so after a
+        ' refused save the flag would still be set when 取消 closes the form.
         If DialogResult <> DialogResult.OK Then Exit Sub
-        SaveButton.Tag = Nothing
         '记录标题
         If NoteName.Text.Length <= 0 Then
             MsgBox("请输入提醒的名称！", MsgBoxStyle.Information)
@@ -224,15 +223,6 @@ Public Class NoteForm
             ' Control characters are let through so Backspace still works.
             e.Handled = True
         End If
-    End Sub
-
-    ''' <summary>
-    ''' SaveButton has DialogResult OK, which Closing checks; on Mono this handler runs after
-    ''' Closing.
-    ''' </summary>
-    Private Sub SaveButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SaveButton.Click
-        '用户按保存，窗体退出时保存数据
-        SaveButton.Tag = True
     End Sub
 
     Private Sub TextBoxRunTimes_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles TextBoxRunTimes.LostFocus
