@@ -26,6 +26,13 @@ Public Class WindowTests
             f.PanCalendar2.SunDate = #5/31/2004#
             Count(f)
             Assert.Equal("-1", f.DayCount.Text)
+            'a pasted count that is not all digits
+            f.Option2.Checked = True
+            f.DayCount.Text = "1a"
+            Messages.Clear()
+            Answer(AddressOf Ok)
+            Count(f)
+            Assert.EndsWith(":请输入间隔天数！", Messages.Single)
         End Using
     End Sub
 
@@ -142,6 +149,10 @@ Public Class WindowTests
                                    Sub(f)
                                        nf.NoteName.Text = "喝水"
                                        nf.RunTimeOption1.Checked = True
+                                       nf.TextBoxRunTimes.Text = "１２"
+                                       nf.SaveButton.PerformClick()
+                                   End Sub, AddressOf Ok,
+                                   Sub(f)
                                        nf.TextBoxRunTimes.Text = "0"
                                        nf.SaveButton.PerformClick()
                                    End Sub, AddressOf Ok,
@@ -154,7 +165,7 @@ Public Class WindowTests
         Dim nl As New NoteCall.NoteList
         nl.AddNewNote(True)
         rest.Dispose()
-        Assert.Equal(New String() {"NoteCall:请输入提醒的名称！", "NoteCall:请输入一个大于0的数字在重复次数的空格内！", "NoteCall:请选择结束日期大于提醒的开始日期！"}, Messages.ToArray)
+        Assert.Equal(New String() {"NoteCall:请输入提醒的名称！", "NoteCall:请输入一个大于0的数字在重复次数的空格内！", "NoteCall:请输入一个大于0的数字在重复次数的空格内！", "NoteCall:请选择结束日期大于提醒的开始日期！"}, Messages.ToArray)
         Assert.Equal(0, SavedNotes.Count)
     End Sub
 
@@ -222,6 +233,15 @@ Public Class WindowTests
         nl.ShowMissNote()
         rest.Dispose()
         Assert.Empty(Messages)
+        'started without -T, the text alone is recorded
+        Using f As New Note.showForm
+            f.NoteLabel.Text = "散步"
+            Answer(AddressOf Ok)
+            GetType(Note.showForm).GetMethod("NoteLabel_LinkClicked", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f, New Object() {f.NoteLabel, Nothing})
+        End Using
+        Dim pass As New DataSet
+        pass.ReadXml(IO.Path.Combine(Application.StartupPath, "PassData.dat"))
+        Assert.Equal("散步", pass.Tables("PassNote").Rows(1)("NoteID"))
     End Sub
 
     <Fact>
@@ -235,6 +255,9 @@ Public Class WindowTests
                        countdown.shutDownTime.Value = Now.AddSeconds(12)
                        countdown.ButtonOK.PerformClick()
                    End Sub)
+            f.MI_Ico_ShutDown.PerformClick()
+            'opened again and closed without 取消 (as by its title bar), the schedule stands
+            Answer(Sub(d) d.DialogResult = DialogResult.Cancel)
             f.MI_Ico_ShutDown.PerformClick()
             Assert.True(f.MI_Ico_ShutDown.Checked)
             Dim started As Date = Now

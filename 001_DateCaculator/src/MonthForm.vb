@@ -62,8 +62,9 @@ Public Class MonthForm
         Dim I As Integer
         OneDate = PanCalendar1.SunDate
         AnotherDate = PanCalendar2.SunDate
-        ' This check also runs in interval mode, where the parsed count is later overwritten.
-        If DayCount.Text = "" Then
+        ' This check also runs in interval mode, where the parsed count is later overwritten. A
+        ' pasted count that is not all digits is refused as well.
+        If DayCount.Text = "" Or DayCount.Text Like "*[!0-9]*" Then
             MsgBox("请输入间隔天数！", MsgBoxStyle.Information, FormTitle)
             DayCount.Focus()
             Exit Sub
@@ -105,6 +106,7 @@ Public Class MonthForm
     Private Sub LinkLabel1_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LinkLabel1.LinkClicked
         Dim af As New MonthCal.aboutForm
         af.ShowDialog()
+        af.Dispose()
     End Sub
 
     Private Sub DayCount_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles DayCount.LostFocus

@@ -106,7 +106,7 @@ Public Class NoteForm
         End If
         ' Setting Checked raises MusicCheckBox_CheckedChanged, which enables or disables the list
         ' and the preview button to match.
-        MusicCheckBox.Checked = PanNote.MusicName.Length > 0
+        MusicCheckBox.Checked = PanNote.MusicName.Length > 0 And MusicCheckBox.Enabled
 
         StopCheckBox.Checked = PanNote.Pause
     End Sub
@@ -143,8 +143,8 @@ Public Class NoteForm
             Dim tempInteger As Integer
             '记录想提醒的次数时
             '如果输入的不是数字就提示用户重新输入，并阻止退出子窗体
-            tempInteger = CInt(TextBoxRunTimes.Text)
-            ' Zero is rejected as well as negative counts.
+            Integer.TryParse(TextBoxRunTimes.Text, tempInteger)
+            ' Zero is rejected as well as negative counts and text that is no Integer.
             If tempInteger <= 0 Then
                 MsgBox("请输入一个大于0的数字在重复次数的空格内！", _
                     MsgBoxStyle.Information)
@@ -287,9 +287,11 @@ Public Class NoteForm
     End Sub
 
     Private Sub TextBoxRunTimes_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles TextBoxRunTimes.TextChanged
-        ' Empty text is skipped so CInt is not run while the field is being cleared.
-        If TextBoxRunTimes.Enabled And Len(TextBoxRunTimes.Text) > 0 Then
-            PanNote.RepeatTimes = CInt(TextBoxRunTimes.Text)
+        ' Empty text is skipped while the field is being cleared, and text that is no Integer (a
+        ' full-width digit, a count past its range) until LostFocus puts it right.
+        Dim Times As Integer
+        If TextBoxRunTimes.Enabled And Integer.TryParse(TextBoxRunTimes.Text, Times) Then
+            PanNote.RepeatTimes = Times
         End If
     End Sub
 

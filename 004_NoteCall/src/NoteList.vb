@@ -308,8 +308,10 @@ Public Class NoteList
     End Function
 
     Private Function NowWithoutSec() As Date
-        ' Seconds are zeroed so that comparisons with reminder times work per minute.
-        Dim sresult As New Date(Now.Year, Now.Month, Now.Day, Now.Hour, Now.Minute, 0)
+        ' Seconds are zeroed so that comparisons with reminder times work per minute. The clock is
+        ' read once, so the parts cannot come from both sides of a new hour or day.
+        Dim Clock As Date = Now
+        Dim sresult As New Date(Clock.Year, Clock.Month, Clock.Day, Clock.Hour, Clock.Minute, 0)
         Return sresult
     End Function
 End Class

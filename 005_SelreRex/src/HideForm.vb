@@ -188,14 +188,16 @@ Public Class HideForm
         Else
             SetForm.shutDownTime.Value = Now
         End If
-        ' The timer stays off while the dialog is open. It is turned back on only when OK is
-        ' chosen, so Cancel leaves it disabled.
+        ' The timer stays off while the dialog is open. OK turns it back on; 取消 disposes the form,
+        ' which clears the schedule, and a dialog closed any other way leaves the schedule running.
         SetForm.Timer1.Enabled = False
         If SetForm.ShowDialog(Me) = System.Windows.Forms.DialogResult.OK Then
             Me.MI_Ico_ShutDown.Checked = True
             ShutDownTime = SetForm.shutDownTime.Value
             Me.MI_Ico_ShutDown.Text = "定时关机(&E)    " & ShutDownTime.ToLongTimeString
             ShutDown = True
+            SetForm.Timer1.Enabled = True
+        ElseIf ShutDown Then
             SetForm.Timer1.Enabled = True
         End If
     End Sub

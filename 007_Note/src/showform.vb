@@ -31,12 +31,12 @@ Public Class showForm
         Dim sArgs() As String '接受命令行数组
         sArgs = System.Environment.GetCommandLineArgs()
         For argCount = sArgs.GetLowerBound(0) To sArgs.GetUpperBound(0)
-            ' Replace removes every "-n" in the argument, not only the prefix.
+            ' Only the two-character prefix is cut, so a "-n" or "-m" inside the value stays.
             If sArgs(argCount).StartsWith("-n") Then '命令行参数的提示信息
-                NoteLabel.Text = sArgs(argCount).Replace("-n", "")
+                NoteLabel.Text = sArgs(argCount).Substring(2)
             End If
             If sArgs(argCount).StartsWith("-m") Then '命令行参数,媒体文件路径及文件名
-                MusicFile = sArgs(argCount).Replace("-m", "")
+                MusicFile = sArgs(argCount).Substring(2)
             End If
             If sArgs(argCount).StartsWith("-T") Then '命令行参数提示时间
                 NoteTime = sArgs(argCount).Replace("-T", "")
@@ -55,7 +55,7 @@ Public Class showForm
 #Region "移动效果"
     Private Sub moveTimer_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MoveTimer.Tick
         Me.TopMost = False '将窗口总在最顶端属性设置为否
-        Me.Opacity = 80 '设置窗口的透明度
+        Me.Opacity = 0.8 '设置窗口的透明度
         Me.Top = Me.Top + moveStep
         '移动一步
         topstep = topstep + 1
@@ -132,8 +132,9 @@ Public Class showForm
             ds.Tables("PassNote").PrimaryKey = pks
         End If
         strNewRow = ds.Tables("PassNote").NewRow
-        ' The text and time are joined, so "Meeting" with "-T9:00" gives "Meeting9:00".
-        strNewRow("NoteID") = NoteLabel.Text + NoteTime.ToString
+        ' The text and time are joined, so "Meeting" with "-T9:00" gives "Meeting9:00"; without -T
+        ' the text alone.
+        strNewRow("NoteID") = NoteLabel.Text & NoteTime
         Try
             ds.Tables("PassNote").Rows.Add(strNewRow)
             ds.WriteXml(strFileName, XmlWriteMode.IgnoreSchema)
