@@ -267,6 +267,9 @@ Public Class WindowTests
             End While
             Assert.True(countdown.Mtime.Visible)
             Assert.Equal(New String() {"10", "9", "8", "7", "6", "5", "4", "3", "2", "1"}, counts.ToArray)
+            'the item chosen while the countdown shows
+            f.MI_Ico_ShutDown.PerformClick()
+            Assert.True(countdown.Visible)
             countdown.Dispose()
             f.ClockNotifyIcon.Visible = False
         End Using

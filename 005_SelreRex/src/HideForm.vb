@@ -182,6 +182,10 @@ Public Class HideForm
     Private Sub MI_Ico_ShutDown_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MI_Ico_ShutDown.Click
         If SetForm Is Nothing Then
             SetForm = New SetShutDown
+        ElseIf SetForm.Visible Then
+            ' The countdown shows the form already, with its 取消; it cannot also open as a dialog.
+            SetForm.Activate()
+            Exit Sub
         End If
         If ShutDown Then
             SetForm.shutDownTime.Value = ShutDownTime
