@@ -26,6 +26,14 @@ Public Class WindowTests
             f.PanCalendar2.SunDate = #5/31/2004#
             Count(f)
             Assert.Equal("-1", f.DayCount.Text)
+            'a second interval, with the last one's minus sign still in the box
+            f.PanCalendar2.SunDate = #5/30/2004#
+            Messages.Clear()
+            Using Answer(AddressOf Ok)
+                Count(f)
+            End Using
+            Assert.Empty(Messages)
+            Assert.Equal("-2", f.DayCount.Text)
             'a pasted count that is not all digits
             f.Option2.Checked = True
             f.DayCount.Text = "1a"

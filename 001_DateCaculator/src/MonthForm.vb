@@ -62,14 +62,14 @@ Public Class MonthForm
         Dim I As Integer
         OneDate = PanCalendar1.SunDate
         AnotherDate = PanCalendar2.SunDate
-        ' This check also runs in interval mode, where the parsed count is later overwritten. A
-        ' pasted count that is not all digits is refused as well.
-        If DayCount.Text = "" Or DayCount.Text Like "*[!0-9]*" Then
+        ' This check also runs in interval mode, where the parsed count is later overwritten. An
+        ' empty box is refused, and so is a count that is no Integer, such as a pasted "1a"; the
+        ' minus sign of an interval written back into the box passes.
+        If Not Integer.TryParse(DayCount.Text, I) Then
             MsgBox("请输入间隔天数！", MsgBoxStyle.Information, FormTitle)
             DayCount.Focus()
             Exit Sub
         End If
-        I = CInt(DayCount.Text)
         If Option1.Checked = True Then
             OneDate = AnotherDate.AddDays(-I)
             PanCalendar1.SunDate = OneDate
