@@ -6,8 +6,8 @@ Public Class DFCalControl
     Public Event TimeChange()
     Public Event DateChange()
 
-    Private varMaxDate As Date = #12/31/2049#
-    Private varMinDate As Date = #1/31/1900#
+    Private varMaxDate As Date = EndDate
+    Private varMinDate As Date = BeginDate
     Private tCNDate As CNDate
     Private LDayCount As Integer
     Private varSunDateFormat As ShowDataType
@@ -189,7 +189,7 @@ Public Class DFCalControl
             Smi = CShort(Me.SDate.Value.Minute)
             RaiseEvent TimeChange()
         Else
-            Dim dtTmp As New Date(CInt(Sy), CInt(Sm), CInt(Sd), CInt(Sh), CInt(Smi), 0)
+            Dim dtTmp As New Date(Sy, Sm, Sd, Sh, Smi, 0)
             ' Assigning SDate re-enters SDate_ValueChanged, so it is written only when hour or
             ' minute actually differ. Seconds are always set to zero.
             If dtTmp <> SDate.Value Then
@@ -201,23 +201,19 @@ Public Class DFCalControl
     End Sub
 
 
-    Private backTianCNDate As CNDate
+    Private lastCNDate As CNDate
     Private Sub SetDate()
         '如果同上一次数据一样，放弃处理
-        If tCNDate.SDate = backTianCNDate.SDate Then
+        If tCNDate.SDate = lastCNDate.SDate Then
             Exit Sub
         End If
-        backTianCNDate = tCNDate
+        lastCNDate = tCNDate
 
         '处理日期、时间
-        Dim Sy As Short
         Dim Sm As Int32
-        Dim Sd As Short
         Dim Sh As Short
         Dim Smi As Short
-        Dim tmpLMonth As String
 
-        tmpLMonth = LMonthCB.Text
         Me.TianDiLabel.Text = tCNDate.TianGan & tCNDate.DiZhi & "年"
 
         Sh = CShort(Me.SDate.Value.Hour)
@@ -226,7 +222,7 @@ Public Class DFCalControl
         ' Only the date is replaced; hour and minute are kept. The re-entered SDate_ValueChanged
         ' exits at its tCNDate check because tCNDate already holds this date.
         If SDate.Value.Date <> tCNDate.SDate Then
-            Me.SDate.Value = New Date(tCNDate.SDate.Year, tCNDate.SDate.Month, tCNDate.SDate.Day, CInt(Sh), CInt(Smi), 0)
+            Me.SDate.Value = New Date(tCNDate.SDate.Year, tCNDate.SDate.Month, tCNDate.SDate.Day, Sh, Smi, 0)
         End If
 
         '设置农历月
@@ -236,9 +232,9 @@ Public Class DFCalControl
         ' selection must go by text.
         For Sm = 1 To 12
             ' Each month name is two characters, so month 3 starts at offset 4.
-            LMonthCB.Items.Add(monthNameStr.Substring(CInt((Sm - 1) * 2), 2))
+            LMonthCB.Items.Add(monthNameStr.Substring((Sm - 1) * 2, 2))
             If tCNDate.LeapMonth = Sm Then
-                LMonthCB.Items.Add("闰" & monthNameStr.Substring(CInt((Sm - 1) * 2), 2))
+                LMonthCB.Items.Add(LeapChar & monthNameStr.Substring((Sm - 1) * 2, 2))
             End If
         Next Sm
         ' Setting the text fires the combo handlers; they exit because the text already equals
@@ -250,7 +246,7 @@ Public Class DFCalControl
         For Sm = 0 To tCNDate.LDayCount - 1
             ' Day names are stored three characters apart and two are taken, so day 5 starts at
             ' offset 12.
-            LDayCB.Items.Add(DayStr.Substring(CInt(Sm * 3), 2))
+            LDayCB.Items.Add(DayStr.Substring(Sm * 3, 2))
         Next Sm
         LDayCB.Text = tCNDate.LDay
 

@@ -59,7 +59,7 @@ Module DateModule
 
         ' Dates outside the table return with only the Gregorian date, week, today flag and limits
         ' filled. The lunar fields stay empty.
-        If (VarDate < cd.SDate) Or (VarDate > "2049-12-31") Then
+        If (VarDate < cd.SDate) Or (VarDate > EndDate) Then
             Return CurDate
         End If
         Dim i, baseDate As Integer
