@@ -311,7 +311,6 @@ Public Class NoteList
         ' Seconds are zeroed so that comparisons with reminder times work per minute. The clock is
         ' read once, so the parts cannot come from both sides of a new hour or day.
         Dim Clock As Date = Now
-        Dim sresult As New Date(Clock.Year, Clock.Month, Clock.Day, Clock.Hour, Clock.Minute, 0)
-        Return sresult
+        Return New Date(Clock.Year, Clock.Month, Clock.Day, Clock.Hour, Clock.Minute, 0)
     End Function
 End Class

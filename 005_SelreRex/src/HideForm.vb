@@ -23,12 +23,10 @@ Public Class HideForm
     End Sub
 
     Private Sub HideForm_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        Dim strAtom As String
         Dim lngAtom As Long
-        strAtom = AppAtom
         ' A nonzero atom means another copy has already registered the same name, so this copy
         ' disposes itself.
-        lngAtom = GlobalFindAtom(strAtom)
+        lngAtom = GlobalFindAtom(AppAtom)
         If lngAtom Then
             ' Windows 95 下，查找到原子就意味着已经运行了一个实例，
             ' 不管有没有显示窗体。
@@ -36,7 +34,7 @@ Public Class HideForm
             Me.Dispose()
             End
         Else
-            AtomId = GlobalAddAtom(strAtom)
+            AtomId = GlobalAddAtom(AppAtom)
         End If
         '在 Win95 下中断，系统不能自动删除原子，需要在下面第一行定义
         ' 原子变量然后调用 GlobalDeleteAtom(AtomID)

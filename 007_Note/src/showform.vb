@@ -1,4 +1,4 @@
-Imports dfwave
+Imports DFWave
 Public Class showForm
 
     Private moveStep, topstep As Integer
@@ -143,7 +143,7 @@ Public Class showForm
             ds.Dispose()
             ds = Nothing
         End Try
-        MoveStep = 8 '设置窗体下滚
+        moveStep = 8 '设置窗体下滚
         Me.MoveTimer.Enabled = True
     End Sub
 #End Region
@@ -171,7 +171,7 @@ Public Class showForm
     End Sub
 
     Private Sub CloseTimer_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CloseTimer.Tick
-        MoveStep = 8 '设置窗体下滚
+        moveStep = 8 '设置窗体下滚
         Me.MoveTimer.Enabled = True
     End Sub
 

@@ -78,7 +78,7 @@ Public Class mainForm
 
 #Region "读入时光"
     Private Sub MenuMonth_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuMonth.Click
-        runexe("DateCaculator.exe", "-STARTKEY")
+        RunExe("DateCaculator.exe", "-STARTKEY")
     End Sub
 
     Private Sub RunExe(ByVal ExeName As String, ByVal Para As String)
@@ -114,7 +114,7 @@ Public Class mainForm
             Case 2
                 varNoteList.DeleteNote(dfDataGrid.CurrentRowIndex)
             Case 3
-                runexe("DateCaculator.exe", "-STARTKEY")
+                RunExe("DateCaculator.exe", "-STARTKEY")
             Case 4
                 Dim varAboutForm As New MonthCal.aboutForm
                 varAboutForm.ShowDialog(Me)
