@@ -198,10 +198,8 @@ Public Class HideForm
             ShutDownTime = SetForm.shutDownTime.Value
             Me.MI_Ico_ShutDown.Text = "定时关机(&E)    " & ShutDownTime.ToLongTimeString
             ShutDown = True
-            SetForm.Timer1.Enabled = True
-        ElseIf ShutDown Then
-            SetForm.Timer1.Enabled = True
         End If
+        If ShutDown Then SetForm.Timer1.Enabled = True
     End Sub
 
     Private Sub RunExe(ByVal ExeName As String, ByVal Para As String)
